@@ -17,7 +17,7 @@ Public Class WebForm1
 
 
         email.EnableSsl = True
-        email.Host = "box888.bluehost.com"
+        email.Host = If(Environment.GetEnvironmentVariable("SMTP_HOST"), "box888.bluehost.com")
         email.Port = 25
         email.Credentials = New System.Net.NetworkCredential("smtpuser@example.com", "YOUR_SMTP_PASSWORD")
 
