@@ -21,8 +21,6 @@ Public Class WebForm1
         email.Port = 25
         email.Credentials = New System.Net.NetworkCredential("smtpuser@example.com", "YOUR_SMTP_PASSWORD")
 
-        mail.To.Add(txtEmail.Text)
-
         mail.CC.Add("copy@example.com")
         mail.From = New MailAddress("store@example.com")
 
@@ -40,9 +38,10 @@ Public Class WebForm1
         mail.Body = EmailBody.ToString
 
         Try
+            mail.To.Add(txtEmail.Text)
             email.Send(mail)
-        Catch
-            MsgBox("The following exception occurred: ")
+        Catch ex As Exception
+            MsgBox("The following exception occurred: " & ex.Message)
         End Try
 
         MsgBox("Mail message sender ending")

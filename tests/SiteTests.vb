@@ -43,17 +43,19 @@ Public Class SiteTests
     End Sub
 
     <Fact>
-    Public Sub SubmitWithNoMailServerStillAnswersTheForm()
+    Public Sub SubmitThatCannotSendStillAnswersTheForm()
         Assert.Contains("name=""Button1""", Submit())
+        Assert.Contains("name=""Button1""", Submit(""))
     End Sub
 
     ' Posts the form back as a browser does, pressing OK on each message box until the answer comes.
-    Private Function Submit() As String
+    Private Function Submit(Optional email As String = Nothing) As String
         Dim page = Client.GetStringAsync("WebForm1.aspx").Result
         Dim fields = Regex.Matches(page, "name=""(__\w+)"" id=""\w+"" value=""([^""]*)""").ToDictionary(Function(m) m.Groups(1).Value, Function(m) m.Groups(2).Value)
         For i = 0 To Boxes.Length - 1
             fields(Boxes(i)) = Values(i)
         Next
+        fields("txtEmail") = If(email, Values(2))
         fields("Button1") = "Send"
         Dim answer = Client.PostAsync("WebForm1.aspx", New FormUrlEncodedContent(fields))
         Do Until answer.Wait(1000)
